@@ -1,0 +1,106 @@
+Public Class JavaLoader
+
+    Private lang As New language
+
+    ''' <summary>
+    ''' Runs one loader command and waits for it to exit. An empty jl_loc leaves the working
+    ''' directory unset.
+    ''' </summary>
+    Public Sub RunCommand(ByVal myarg As String, Optional ByVal jl_loc As String = "")
+
+        Dim jl_password = Form1.MaskedTextBox1.Text
+
+        Dim CmdProcess As New Process
+        CmdProcess.StartInfo.UseShellExecute = False
+        CmdProcess.StartInfo.RedirectStandardOutput = True
+        CmdProcess.StartInfo.FileName = "javaloader.exe"
+        CmdProcess.StartInfo.WorkingDirectory = jl_loc
+
+        If jl_password = "" Then
+            CmdProcess.StartInfo.Arguments = "-u " & myarg
+        Else
+            ' The password follows -w with no space. For example, password abc with "dir" gives
+            ' "-u -wabc dir".
+            CmdProcess.StartInfo.Arguments = "-u -w" & jl_password & " " & myarg
+        End If
+
+        CmdProcess.StartInfo.CreateNoWindow = True
+        CmdProcess.Start()
+        CmdProcess.WaitForExit()
+
+    End Sub
+
+    Public Function output(ByVal cmd As String) As String
+        Dim jl_password = Form1.MaskedTextBox1.Text
+
+        Dim CmdProcess As New Process
+        Dim CmdOutput As IO.StreamReader
+        CmdProcess.StartInfo.UseShellExecute = False
+        CmdProcess.StartInfo.RedirectStandardOutput = True
+        CmdProcess.StartInfo.FileName = "javaloader.exe"
+
+        If jl_password = "" Then
+            CmdProcess.StartInfo.Arguments = "-u " & cmd
+        Else
+            CmdProcess.StartInfo.Arguments = "-u -w" & jl_password & " " & cmd
+        End If
+
+        CmdProcess.StartInfo.CreateNoWindow = True
+        CmdProcess.Start()
+        CmdOutput = CmdProcess.StandardOutput
+        Dim myoutput As String
+        ' Standard output is read to the end before WaitForExit, so a full pipe cannot block the
+        ' child.
+        myoutput = CmdOutput.ReadToEnd()
+        CmdProcess.WaitForExit()
+        output = myoutput
+    End Function
+
+    Public Sub onradio()
+        RunCommand("radio on")
+    End Sub
+
+    Public Sub killradio()
+        RunCommand("radio off")
+    End Sub
+
+    ''' <summary>
+    ''' The radio is switched off before the prompt and stays off whether or not the user confirms.
+    ''' </summary>
+    Public Sub itpolicy()
+        killradio()
+        lang.Load()
+        Dim returnvalue As MsgBoxResult
+        returnvalue = MsgBox(lang.FactoryReset, MsgBoxStyle.YesNo)
+        If returnvalue = MsgBoxResult.Yes Then
+            RunCommand("resettofactory")
+            MsgBox(lang.FactoryResetSuccess)
+        End If
+
+    End Sub
+
+    Public Sub WipeDevice()
+        killradio()
+        lang.Load()
+        Dim returnvalue As MsgBoxResult
+        returnvalue = MsgBox(lang.FactoryReset, MsgBoxStyle.YesNo)
+        If returnvalue = MsgBoxResult.Yes Then
+            RunCommand("wipe")
+            MsgBox(lang.DeviceWipeCompleted)
+        End If
+
+    End Sub
+
+    Public Sub wipeapps()
+        killradio()
+        lang.Load()
+        Dim returnvalue As MsgBoxResult
+        returnvalue = MsgBox(lang.Erase3rdParty, MsgBoxStyle.YesNo)
+        If returnvalue = MsgBoxResult.Yes Then
+            RunCommand("wipe -a")
+            MsgBox(lang.WipeComplete)
+        End If
+
+    End Sub
+
+End Class
