@@ -3,7 +3,7 @@ Imports System.Text
 
 ''' <summary>
 ''' Holds the message texts read from Language.txt. Load also writes control texts and layout
-''' straight onto Form1, Form3, Form4, input and os.
+''' straight onto Form1, Form3, Form4, input and OsSelectorForm.
 ''' </summary>
 Public Class language
 
@@ -448,11 +448,11 @@ Public Class language
                 Form3.Cancel.Text = sread2.ReadLine()
                 Form3.Save.Text = sread2.ReadLine()
                 input.Label1.Text = sread2.ReadLine()
-                input.OK.Text = sread2.ReadLine()
+                input.OkButton.Text = sread2.ReadLine()
                 input.Cancel.Text = sread2.ReadLine()
-                os.Label1.Text = sread2.ReadLine()
-                os.Cancel.Text = sread2.ReadLine()
-                os.LoadOS.Text = sread2.ReadLine()
+                OsSelectorForm.Label1.Text = sread2.ReadLine()
+                OsSelectorForm.Cancel.Text = sread2.ReadLine()
+                OsSelectorForm.LoadOS.Text = sread2.ReadLine()
                 _NoOS_txt = sread2.ReadLine
                 _ChooseOS_txt = sread2.ReadLine
                 _psswrd = sread2.ReadLine
@@ -549,11 +549,11 @@ Public Class language
                     Form3.Cancel.Text = sread2.ReadLine()
                     Form3.Save.Text = sread2.ReadLine()
                     input.Label1.Text = sread2.ReadLine()
-                    input.OK.Text = sread2.ReadLine()
+                    input.OkButton.Text = sread2.ReadLine()
                     input.Cancel.Text = sread2.ReadLine()
-                    os.Label1.Text = sread2.ReadLine()
-                    os.Cancel.Text = sread2.ReadLine()
-                    os.LoadOS.Text = sread2.ReadLine()
+                    OsSelectorForm.Label1.Text = sread2.ReadLine()
+                    OsSelectorForm.Cancel.Text = sread2.ReadLine()
+                    OsSelectorForm.LoadOS.Text = sread2.ReadLine()
                     _NoOS_txt = sread2.ReadLine
                     _ChooseOS_txt = sread2.ReadLine
                     _psswrd = sread2.ReadLine
@@ -648,11 +648,11 @@ Public Class language
                     Form3.Cancel.Text = sread2.ReadLine()
                     Form3.Save.Text = sread2.ReadLine()
                     input.Label1.Text = sread2.ReadLine()
-                    input.OK.Text = sread2.ReadLine()
+                    input.OkButton.Text = sread2.ReadLine()
                     input.Cancel.Text = sread2.ReadLine()
-                    os.Label1.Text = sread2.ReadLine()
-                    os.Cancel.Text = sread2.ReadLine()
-                    os.LoadOS.Text = sread2.ReadLine()
+                    OsSelectorForm.Label1.Text = sread2.ReadLine()
+                    OsSelectorForm.Cancel.Text = sread2.ReadLine()
+                    OsSelectorForm.LoadOS.Text = sread2.ReadLine()
                     _NoOS_txt = sread2.ReadLine
                     _ChooseOS_txt = sread2.ReadLine
                     _psswrd = sread2.ReadLine
@@ -745,11 +745,11 @@ Public Class language
                     Form3.Cancel.Text = sread2.ReadLine()
                     Form3.Save.Text = sread2.ReadLine()
                     input.Label1.Text = sread2.ReadLine()
-                    input.OK.Text = sread2.ReadLine()
+                    input.OkButton.Text = sread2.ReadLine()
                     input.Cancel.Text = sread2.ReadLine()
-                    os.Label1.Text = sread2.ReadLine()
-                    os.Cancel.Text = sread2.ReadLine()
-                    os.LoadOS.Text = sread2.ReadLine()
+                    OsSelectorForm.Label1.Text = sread2.ReadLine()
+                    OsSelectorForm.Cancel.Text = sread2.ReadLine()
+                    OsSelectorForm.LoadOS.Text = sread2.ReadLine()
                     _NoOS_txt = sread2.ReadLine
                     _ChooseOS_txt = sread2.ReadLine
                     _psswrd = sread2.ReadLine
