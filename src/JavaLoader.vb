@@ -13,8 +13,8 @@ Public Class JavaLoader
         Dim CmdProcess As New Process
         CmdProcess.StartInfo.UseShellExecute = False
         CmdProcess.StartInfo.RedirectStandardOutput = True
-        CmdProcess.StartInfo.FileName = "javaloader.exe"
-        CmdProcess.StartInfo.WorkingDirectory = jl_loc
+        CmdProcess.StartInfo.FileName = IO.Path.GetFullPath("javaloader.exe")
+        If jl_loc <> "" Then CmdProcess.StartInfo.WorkingDirectory = IO.Path.GetFullPath(jl_loc)
 
         If jl_password = "" Then
             CmdProcess.StartInfo.Arguments = "-u " & myarg

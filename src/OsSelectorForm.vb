@@ -114,7 +114,7 @@ Public Class OsSelectorForm
             ' The registry is restored only after the loader exits. If neither Loader.exe exists,
             ' the import still runs straight away.
             If File.Exists(UserLocation) Then
-                Loader.StartInfo.FileName = UserLocation
+                Loader.StartInfo.FileName = Path.GetFullPath(UserLocation)
                 Loader.Start()
                 Loader.WaitForExit()
             ElseIf File.Exists(HardLocation) Then
