@@ -13,7 +13,7 @@ Public Class StartTests
                      Assert.False(ui.Main.ReadSysBox.Visible Or ui.Main.EventLogBox.Visible Or ui.Main.Panel1.Visible Or ui.Main.ProgressBar1.Visible Or ui.Main.Compact.Visible)
                      Assert.Equal("Installed OSs on PC:", ui.Forms.OsSelectorForm.Label1.Text)
                      Assert.Equal("Save", ui.Forms.Form3.Save.Text)
-                     ui.Main.BackupApps.PerformClick()
+                     ui.Click(ui.Main.BackupApps)
                      Assert.True(ui.Forms.input.Visible)
                      Assert.Equal("OK", ui.Forms.input.OkButton.Text)
                      Dim link As Reflection.MethodInfo = GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

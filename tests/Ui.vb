@@ -79,6 +79,12 @@ Friend Class Ui
         Return folder
     End Function
 
+    ''' <summary>Clicks a button of the main window as a user does, on its tab page.</summary>
+    Public Sub Click(ByVal button As Button)
+        If TypeOf button.Parent Is TabPage Then Main.TabControl1.SelectedTab = CType(button.Parent, TabPage)
+        button.PerformClick()
+    End Sub
+
     ''' <summary>Queues the buttons that close the next dialogs, in order.</summary>
     Public Sub Answer(ByVal ParamArray buttons() As String)
         For Each button As String In buttons
