@@ -13,16 +13,20 @@ Public Class Form1
         ConnectButton.Text = lang.connect_text
     End Sub
 
-    ''' <summary>
-    ''' Widens the window as input.backup does and shows one side view, with its save button if
-    ''' it has one.
-    ''' </summary>
-    Private Sub ShowSide(ByVal view As Control, ByVal button As Control)
+    Private Sub HideSide()
         ReadSysBox.Visible = False
         EventLogBox.Visible = False
         Panel1.Visible = False
         SaveButton.Visible = False
         SaveButtonEventLog.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Widens the window as input.backup does and shows one side view, with its save button if
+    ''' it has one.
+    ''' </summary>
+    Private Sub ShowSide(ByVal view As Control, ByVal button As Control)
+        HideSide()
         view.Visible = True
         If button IsNot Nothing Then button.Visible = True
         While Me.Width < 626
@@ -40,6 +44,13 @@ Public Class Form1
             If Not (line.Split(" "c)(0) = "Name" OrElse line.StartsWith("-")) Then lines.Add(line)
         Next
         Return lines
+    End Function
+
+    Private Function ChooseFiles(ByVal title As String, ByVal filter As String, ByVal multiselect As Boolean) As Boolean
+        OpenFileDialog1.Title = title
+        OpenFileDialog1.Filter = filter
+        OpenFileDialog1.Multiselect = multiselect
+        Return OpenFileDialog1.ShowDialog() = DialogResult.OK
     End Function
 
     ''' <summary>
@@ -119,10 +130,7 @@ Public Class Form1
     End Sub
 
     Private Sub InstallCODs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstallCODs.Click
-        OpenFileDialog1.Title = lang.InstallCOD
-        OpenFileDialog1.Filter = "COD|*.cod"
-        OpenFileDialog1.Multiselect = True
-        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then LoadFiles(OpenFileDialog1.FileNames)
+        If ChooseFiles(lang.InstallCOD, "COD|*.cod", True) Then LoadFiles(OpenFileDialog1.FileNames)
     End Sub
 
     Private Sub SaveCODs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveCODs.Click
@@ -153,10 +161,7 @@ Public Class Form1
     End Sub
 
     Private Sub InstallJADButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstallJADButton.Click
-        OpenFileDialog1.Title = lang.InstallJAD
-        OpenFileDialog1.Filter = "JAD|*.jad"
-        OpenFileDialog1.Multiselect = False
-        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then LoadFiles(OpenFileDialog1.FileNames)
+        If ChooseFiles(lang.InstallJAD, "JAD|*.jad", False) Then LoadFiles(OpenFileDialog1.FileNames)
     End Sub
 
     Private Sub JADMaker_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JADMaker.Click
@@ -164,10 +169,7 @@ Public Class Form1
     End Sub
 
     Private Sub AddCODFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddCODFiles.Click
-        OpenFileDialog1.Title = AddCODFiles.Text
-        OpenFileDialog1.Filter = "COD|*.cod"
-        OpenFileDialog1.Multiselect = True
-        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then JadMakerBox.Items.AddRange(OpenFileDialog1.FileNames)
+        If ChooseFiles(AddCODFiles.Text, "COD|*.cod", True) Then JadMakerBox.Items.AddRange(OpenFileDialog1.FileNames)
     End Sub
 
     Private Sub ClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearAll.Click
@@ -273,11 +275,7 @@ Public Class Form1
     End Sub
 
     Private Sub Compact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Compact.Click
-        ReadSysBox.Visible = False
-        EventLogBox.Visible = False
-        Panel1.Visible = False
-        SaveButton.Visible = False
-        SaveButtonEventLog.Visible = False
+        HideSide()
         Compact.Visible = False
         Me.Width = narrowWidth
     End Sub

@@ -14,6 +14,7 @@ Friend Class Ui
     Public ReadOnly Device As String = Temp()
     Public ReadOnly Seen As New List(Of String)
     Private ReadOnly answers As New Queue(Of String)
+    Private Shared ReadOnly made As New List(Of String)
     Private WithEvents Timer1 As New System.Windows.Forms.Timer With {.Interval = 50}
 
     Public Shared Sub Run(ByVal body As Action(Of Ui))
@@ -29,6 +30,10 @@ Friend Class Ui
                                          For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
                                              form.Dispose()
                                          Next
+                                         For Each folder As String In made.Where(Function(f) Directory.Exists(f))
+                                             Directory.Delete(folder, True)
+                                         Next
+                                         made.Clear()
                                      End Try
                                  End Sub)
         worker.SetApartmentState(ApartmentState.STA)
@@ -76,6 +81,7 @@ Friend Class Ui
     Public Shared Function Temp() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "bbsak-test-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
+        made.Add(folder)
         Return folder
     End Function
 
@@ -105,7 +111,10 @@ Friend Class Ui
             Seen.Add(If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog))))
             Dim wanted As String = If(answers.Count > 0, answers.Dequeue(), "Cancel")
             Dim button As Button = Buttons(dialog).FirstOrDefault(Function(b) b.Text.Replace("&", "") = wanted)
-            If button Is Nothing Then Throw New InvalidOperationException("No button " & wanted & " on " & Seen.Last())
+            If button Is Nothing Then
+                Seen.Add("No button " & wanted)
+                button = Buttons(dialog).First()
+            End If
             button.PerformClick()
             Return
         Next

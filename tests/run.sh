@@ -10,7 +10,7 @@ bash "$root/stubs/setup.sh" "$bin" > /dev/null
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 cd "$bin"
 set +e
-xvfb-run -a env MONO_IOMAP=all mono "$runner" BBSAK.Tests.dll -noshadow "$@" | tee /tmp/bbsak-tests.log
+timeout 1200 xvfb-run -a env MONO_IOMAP=all mono "$runner" BBSAK.Tests.dll -noshadow "$@" | tee /tmp/bbsak-tests.log
 status=${PIPESTATUS[0]}
 sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' /tmp/bbsak-tests.log |
   { read -r total errors failed skipped; echo "$((total - errors - failed - skipped)) passed, $((errors + failed)) failed"; }
