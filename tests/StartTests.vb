@@ -20,6 +20,8 @@ Public Class StartTests
                      link.Invoke(ui.Main.LinkLabel1, {New LinkLabelLinkClickedEventArgs(ui.Main.LinkLabel1.Links(0))})
                      Assert.True(ui.Forms.Form4.Visible)
                      Assert.Equal("BBSAK", ui.Forms.Form4.TextBox1.Text)
+                     Assert.StartsWith("BBSAK manages a handheld", ui.Forms.Form4.TextBox2.Text)
+                     Assert.Equal("No device found. Check the USB cable and try again.", ui.Lang.nodevice)
                  End Sub)
     End Sub
 
