@@ -61,8 +61,7 @@ Public Class Form1
         For Each file As String In files
             names &= " """ & IO.Path.GetFileName(file) & """"
         Next
-        jl.RunCommand("load" & names, IO.Path.GetDirectoryName(files(0)))
-        MsgBox(lang.InstallSuccess)
+        If jl.RunCommand("load" & names, IO.Path.GetDirectoryName(files(0))) Then MsgBox(lang.InstallSuccess)
     End Sub
 
     Private Sub ConnectButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectButton.Click
@@ -100,8 +99,7 @@ Public Class Form1
     Private Sub RestoreApps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestoreApps.Click
         If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
             jl.wipeapps()
-            jl.RunCommand("load backup.jad", FolderBrowserDialog1.SelectedPath)
-            MsgBox(lang.RestoreReboot)
+            If jl.RunCommand("load backup.jad", FolderBrowserDialog1.SelectedPath) Then MsgBox(lang.RestoreReboot)
         End If
     End Sub
 
@@ -137,14 +135,15 @@ Public Class Form1
         If ReadSysBox.Items.Count = 0 Then
             MsgBox(lang.ReadSysFirst, MsgBoxStyle.Exclamation)
         ElseIf FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
+            Dim saved As Boolean = True
             For Each item As ListViewItem In ReadSysBox.SelectedItems
                 If IO.File.Exists(IO.Path.Combine(FolderBrowserDialog1.SelectedPath, item.Text & ".cod")) Then
                     MsgBox(lang.CodExists & " " & item.Text & ".cod", MsgBoxStyle.Exclamation)
                 Else
-                    jl.RunCommand("save " & item.Text & ".cod", FolderBrowserDialog1.SelectedPath)
+                    saved = jl.RunCommand("save " & item.Text & ".cod", FolderBrowserDialog1.SelectedPath) And saved
                 End If
             Next
-            MsgBox(lang.SaveSuccess)
+            If saved Then MsgBox(lang.SaveSuccess)
         End If
     End Sub
 
@@ -152,10 +151,11 @@ Public Class Form1
         If ReadSysBox.Items.Count = 0 Then
             MsgBox(lang.ReadSysFirst, MsgBoxStyle.Exclamation)
         ElseIf MsgBox(lang.RemoveRead, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            Dim erased As Boolean = True
             For Each item As ListViewItem In ReadSysBox.SelectedItems
-                jl.RunCommand("erase -f " & item.Text)
+                erased = jl.RunCommand("erase -f " & item.Text) And erased
             Next
-            MsgBox(lang.EraseSuccess)
+            If erased Then MsgBox(lang.EraseSuccess)
             ReadSystem.PerformClick()
         End If
     End Sub
@@ -230,11 +230,12 @@ Public Class Form1
                 ProgressBar1.Visible = True
                 ProgressBar1.Value = 0
                 ProgressBar1.Maximum = modules.Count
+                Dim saved As Boolean = True
                 For Each name As String In modules
-                    jl.RunCommand("save " & name & ".cod", FolderBrowserDialog1.SelectedPath)
+                    saved = jl.RunCommand("save " & name & ".cod", FolderBrowserDialog1.SelectedPath) And saved
                     ProgressBar1.Value += 1
                 Next
-                MsgBox(lang.DumpCompleted)
+                If saved Then MsgBox(lang.DumpCompleted)
             End If
         End If
     End Sub
@@ -253,8 +254,7 @@ Public Class Form1
     End Sub
 
     Private Sub ClearEventLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearEventLog.Click
-        jl.RunCommand("cleareventlog")
-        MsgBox(lang.ClearEL)
+        If jl.RunCommand("cleareventlog") Then MsgBox(lang.ClearEL)
     End Sub
 
     Private Sub UpdateCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateCheck.Click

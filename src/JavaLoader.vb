@@ -4,9 +4,9 @@ Public Class JavaLoader
 
     ''' <summary>
     ''' Runs one loader command and waits for it to exit. An empty jl_loc leaves the working
-    ''' directory unset.
+    ''' directory unset. Returns True when the loader exits with code 0.
     ''' </summary>
-    Public Sub RunCommand(ByVal myarg As String, Optional ByVal jl_loc As String = "")
+    Public Function RunCommand(ByVal myarg As String, Optional ByVal jl_loc As String = "") As Boolean
 
         Dim jl_password = Form1.MaskedTextBox1.Text
 
@@ -26,9 +26,13 @@ Public Class JavaLoader
 
         CmdProcess.StartInfo.CreateNoWindow = True
         CmdProcess.Start()
+        ' The output is read to the end so that a full pipe cannot block the loader.
+        CmdProcess.StandardOutput.ReadToEnd()
         CmdProcess.WaitForExit()
+        RunCommand = CmdProcess.ExitCode = 0
+        CmdProcess.Close()
 
-    End Sub
+    End Function
 
     Public Function output(ByVal cmd As String) As String
         Dim jl_password = Form1.MaskedTextBox1.Text
@@ -53,6 +57,7 @@ Public Class JavaLoader
         ' child.
         myoutput = CmdOutput.ReadToEnd()
         CmdProcess.WaitForExit()
+        CmdProcess.Close()
         output = myoutput
     End Function
 
@@ -73,8 +78,7 @@ Public Class JavaLoader
         Dim returnvalue As MsgBoxResult
         returnvalue = MsgBox(lang.FactoryReset, MsgBoxStyle.YesNo)
         If returnvalue = MsgBoxResult.Yes Then
-            RunCommand("resettofactory")
-            MsgBox(lang.FactoryResetSuccess)
+            If RunCommand("resettofactory") Then MsgBox(lang.FactoryResetSuccess)
         End If
 
     End Sub
@@ -85,8 +89,7 @@ Public Class JavaLoader
         Dim returnvalue As MsgBoxResult
         returnvalue = MsgBox(lang.FactoryReset, MsgBoxStyle.YesNo)
         If returnvalue = MsgBoxResult.Yes Then
-            RunCommand("wipe")
-            MsgBox(lang.DeviceWipeCompleted)
+            If RunCommand("wipe") Then MsgBox(lang.DeviceWipeCompleted)
         End If
 
     End Sub
@@ -97,8 +100,7 @@ Public Class JavaLoader
         Dim returnvalue As MsgBoxResult
         returnvalue = MsgBox(lang.Erase3rdParty, MsgBoxStyle.YesNo)
         If returnvalue = MsgBoxResult.Yes Then
-            RunCommand("wipe -a")
-            MsgBox(lang.WipeComplete)
+            If RunCommand("wipe -a") Then MsgBox(lang.WipeComplete)
         End If
 
     End Sub

@@ -63,6 +63,11 @@ Public Class ApplicationTests
                      Assert.DoesNotContain("com_example_game", ui.Modules)
                      Assert.Equal(6, ui.Main.ReadSysBox.Items.Count)
                      Assert.Equal({ui.Lang.ReadSysFirst, ui.Lang.RemoveRead, ui.Lang.EraseSuccess}, ui.Seen)
+                     Directory.Delete(ui.Device, True)
+                     ui.Main.ReadSysBox.Items(1).Selected = True
+                     ui.Answer("Yes")
+                     ui.Click(ui.Main.RemoveCODs)
+                     Assert.Equal(ui.Lang.RemoveRead, ui.Seen.Last())
                  End Sub)
     End Sub
 

@@ -99,6 +99,10 @@ Public Class DeviceTests
     <Fact>
     Public Sub WipeLeavesOnlyTheSystemModules()
         Ui.Start(Sub(ui)
+                     ' Enough modules that the loader's report of them fills more than a pipe.
+                     For i As Integer = 1 To 2000
+                         File.WriteAllText(Path.Combine(ui.Device, "com_example_module_with_a_long_name_" & i & ".cod"), "1.0")
+                     Next
                      ui.Answer("Yes", "OK")
                      ui.Click(ui.Main.WipeDevice)
                      Assert.Equal({"net_rim_bb_browser", "net_rim_bb_facebook", "net_rim_bb_twitter", "net_rim_os"}, ui.Modules)
@@ -111,6 +115,10 @@ Public Class DeviceTests
     Public Sub FactoryResetDropsTheItPolicyAndPassword()
         Ui.Start(Sub(ui)
                      File.WriteAllText(Path.Combine(ui.Device, "password.txt"), "pw")
+                     ui.Answer("Yes")
+                     ui.Click(ui.Main.FactoryReset)
+                     Assert.True(File.Exists(Path.Combine(ui.Device, "itpolicy.txt")))
+                     Assert.Equal({ui.Lang.FactoryReset}, ui.Seen)
                      ui.Main.MaskedTextBox1.Text = "pw"
                      ui.Answer("Yes", "OK")
                      ui.Click(ui.Main.FactoryReset)

@@ -51,6 +51,9 @@ Public Class ToolTests
                      ui.Click(ui.Main.ClearEventLog)
                      Assert.Equal("", IO.File.ReadAllText(Path.Combine(ui.Device, "eventlog.txt")))
                      Assert.Equal({ui.Lang.ELSave, ui.Lang.ClearEL}, ui.Seen.Skip(1))
+                     Directory.Delete(ui.Device, True)
+                     ui.Click(ui.Main.ClearEventLog)
+                     Assert.Equal(3, ui.Seen.Count)
                  End Sub)
     End Sub
 

@@ -68,6 +68,7 @@ Module Program
                 ' Every module but the system's net_rim_ ones; "-a" leaves the event log.
                 For Each cod As String In Modules().Where(Function(m) Not Path.GetFileName(m).StartsWith("net_rim_"))
                     File.Delete(cod)
+                    Console.WriteLine("Erased " & Path.GetFileName(cod))
                 Next
                 If Not names.Contains("-a") Then File.WriteAllText(Path.Combine(device, "eventlog.txt"), "")
             Case "resettofactory"
