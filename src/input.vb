@@ -117,6 +117,7 @@ Public Class input
 
                 MsgBox("No 3rd Party Apps Found.", MsgBoxStyle.Exclamation, "None Found")
                 jl.onradio()
+                g.Dispose()
                 Exit Sub
             End If
 
@@ -135,6 +136,7 @@ Public Class input
             IO.File.Copy("javaloader.exe", backuploc & "\javaloader.exe")
 
             Form1.ProgressBar1.Maximum = cod_counter
+            Dim saved As Boolean = True
 
             ' This loop must filter exactly like the counting loop. An extra kept line would push
             ' Value past Maximum, and ProgressBar rejects that with an exception.
@@ -156,7 +158,7 @@ Public Class input
 
                 ' The loader writes name.cod into the working directory, which here is the backup
                 ' folder.
-                jl.RunCommand("save " & line & ".cod", backuploc & "\")
+                saved = jl.RunCommand("save " & line & ".cod", backuploc & "\") And saved
                 Form1.EventLogBox.Text += line & ".cod"
                 Form1.EventLogBox.Text += vbNewLine
                 Form1.ProgressBar1.Value += 1
@@ -165,13 +167,17 @@ Public Class input
                 ' the loop ends at 75%.
                 Dim percentage = ((Form1.ProgressBar1.Value * 100 \ Form1.ProgressBar1.Maximum).ToString) & "%"
 
-                g.DrawString(percentage, New Font("Verdana", 8, FontStyle.Bold), New SolidBrush(System.Drawing.Color.Black), 170, 4)
+                Using percentFont As New Font("Verdana", 8, FontStyle.Bold)
+                    g.DrawString(percentage, percentFont, Brushes.Black, 170, 4)
+                End Using
 
             Next
 
             ' The loop always stops one step short of Maximum, so the bar is filled here.
             Form1.ProgressBar1.Value = Form1.ProgressBar1.Maximum
-            g.DrawString("100%", New Font("Verdana", 8, FontStyle.Bold), New SolidBrush(System.Drawing.Color.Black), 170, 4)
+            Using percentFont As New Font("Verdana", 8, FontStyle.Bold)
+                g.DrawString("100%", percentFont, Brushes.Black, 170, 4)
+            End Using
 
             ' makealx writes read_temp.txt, which MakeJad reads and then deletes, so this order
             ' must hold.
@@ -184,12 +190,13 @@ Public Class input
                 IO.File.Delete(backuploc & "\javaloader.exe")
             End If
 
-            MsgBox(lang.BackupCompleteText)
+            If saved Then MsgBox(lang.BackupCompleteText)
 
         End If
 
 
         jl.onradio()
+        g.Dispose()
     End Sub
 
     Private Sub input_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -302,10 +309,9 @@ Public Class input
             Next
 
             ' And binds tighter than Or, so this reads (net_rim and whitelisted) or (not net_rim
-            ' and not ignored). A blank line passes the test and writes an entry with empty name,
-            ' version and files elements.
-            If line.Contains("net_rim") And lookupTable.ContainsKey(myapp) Or _
-            Not line.Contains("net_rim") And Not ignoretable.ContainsKey(myapp) Then
+            ' and not ignored). A line without a name, such as a blank line, is skipped.
+            If myapp <> "" And (line.Contains("net_rim") And lookupTable.ContainsKey(myapp) Or _
+            Not line.Contains("net_rim") And Not ignoretable.ContainsKey(myapp)) Then
 
                 'This code block will make sure that our output .ALX file will be stored.
 
@@ -375,6 +381,7 @@ Public Class input
             line = objFSO.ReadLine ' read a line
             myapp = "" 'reset
             myversion = "" ' reset
+            mysize = "" ' reset
 
             Dim wordsplit() As String =
               System.Text.RegularExpressions.Regex.Split(line, "\s+")
@@ -395,8 +402,8 @@ Public Class input
                 counter += 1
             Next
 
-            If line.Contains("net_rim") And lookupTable.ContainsKey(myapp) Or _
-            Not line.Contains("net_rim") And Not ignoretable.ContainsKey(myapp) Then
+            If myapp <> "" And (line.Contains("net_rim") And lookupTable.ContainsKey(myapp) Or _
+            Not line.Contains("net_rim") And Not ignoretable.ContainsKey(myapp)) Then
 
                 If Not myapp = "" Then
                     jad.WriteLine("RIM-COD-URL-" & app_count & ": " & myapp & ".cod")

@@ -97,6 +97,20 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub MakeJadNumbersOnlyNamedLinesWithTheirOwnSize()
+        Ui.Run(Sub(ui)
+                     ui.Forms.input.Show()
+                     Dim folder As String = Path.Combine(Application.StartupPath, "Backup", "jad-" & Guid.NewGuid().ToString("N"))
+                     Directory.CreateDirectory(folder)
+                     File.WriteAllLines(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "read_temp.txt"), {"Name Version Size", "com_a 1.0 100", "", "com_b 2.0", "com_c 1.0 300"})
+                     ui.Forms.input.MakeJad(Path.GetFileName(folder))
+                     Dim jad() As String = File.ReadAllLines(Path.Combine(folder, "backup.jad")).Where(Function(l) l.StartsWith("RIM")).ToArray()
+                     Directory.Delete(folder, True)
+                     Assert.Equal({"RIM-COD-URL-1: com_a.cod", "RIM-COD-Size-1: 100", "RIM-COD-URL-2: com_b.cod", "RIM-COD-URL-3: com_c.cod", "RIM-COD-Size-3: 300"}, jad)
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub WipeLeavesOnlyTheSystemModules()
         Ui.Start(Sub(ui)
                      ' Enough modules that the loader's report of them fills more than a pipe.
