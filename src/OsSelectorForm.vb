@@ -49,6 +49,7 @@ Public Class OsSelectorForm
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadOS.Click
         If ComboBox1.Text = "" Then
             MsgBox(lang.ChooseOS, MsgBoxStyle.Exclamation)
+            Exit Sub
         Else
             Dim hard_Vendor, new_vendor As String
             hard_Vendor = "C:\Program Files (x86)\Common Files\Research In Motion\AppLoader\Vendor.xml"
@@ -87,7 +88,9 @@ Public Class OsSelectorForm
                     If Path.GetFileName(Path.GetDirectoryName(childKey.GetValue("Path"))) <> ComboBox1.Text Then
                         key.DeleteSubKey(child)
                     End If
+                    childKey.Close()
                 Next
+                key.Close()
             ElseIf IntPtr.Size = 8 Then
                 export.StartInfo.Arguments = "EXPORT ""HKLM\Software\Wow6432Node\Research In Motion\AppLoader\SearchPaths"" """ & Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\bbsak.reg"""
                 export.StartInfo.CreateNoWindow = True
@@ -101,7 +104,9 @@ Public Class OsSelectorForm
                     If Path.GetFileName(Path.GetDirectoryName(childKey.GetValue("Path"))) <> ComboBox1.Text Then
                         key.DeleteSubKey(child)
                     End If
+                    childKey.Close()
                 Next
+                key.Close()
             End If
             Dim Loader As New Process
             Loader.StartInfo.UseShellExecute = False
@@ -134,7 +139,6 @@ Public Class OsSelectorForm
             import.Start()
             import.WaitForExit()
         End If
-        ' This runs even when no OS was chosen, so the form closes after the ChooseOS message too.
         ' File.Delete does not throw when the file is absent.
         File.Delete(String.Concat(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "\bbsak.reg"))
         Close()
@@ -162,14 +166,19 @@ Public Class OsSelectorForm
         usbget1.StartInfo.CreateNoWindow = True
         usbget1.Start()
         Dim reader As StreamReader = usbget1.StandardOutput
-        ' Only the first line of the loader's output is read, and the process is not waited on.
+        ' Only the first line of the loader's output is used. The rest is read so that the loader
+        ' can exit before its handle is released.
         Dim data As String = reader.ReadLine()
+        reader.ReadToEnd()
+        usbget1.WaitForExit()
+        usbget1.Close()
         If data = "" Then
             MsgBox(lang.nodevice, MsgBoxStyle.Exclamation)
         ElseIf data.Length - 8 >= 8 Then
-            ' Case labels are compared with exactly these seven characters. When no label matches,
-            ' phonetype keeps its previous value.
-            Dim phone As String = data.Substring(data.Length - 7)
+            ' The eight-character labels are compared with the last eight characters, and the others
+            ' with the last seven. When no label matches, phonetype keeps its previous value.
+            Dim phone As String = data.Substring(data.Length - 8)
+            If Array.IndexOf({"8C000F03", "04000e04", "85001503", "0e000f04", "16000d04", "16001404", "1d001404"}, phone) < 0 Then phone = phone.Substring(1)
             Select Case phone
                 Case "4000d03"
                     phonetype = "8100"

@@ -37,6 +37,18 @@ Public Class OsTests
     End Sub
 
     <Fact>
+    Public Sub CheckPhoneTypeComparesAnEightCharacterIdWhole()
+        Ui.Start(Sub(ui)
+                     Dim package As String = "/Research In Motion/Shared/Loader Files/9860 6.0.0.2"
+                     Directory.CreateDirectory(package)
+                     File.WriteAllText(Path.Combine(ui.Device, "deviceinfo.txt"), "Hardware ID: 0x1d001404" & vbLf & "PIN: 1")
+                     ui.Click(ui.Main.LoadOS)
+                     Directory.Delete(package)
+                     Assert.Equal({"9860 6.0.0.2"}, ui.Forms.OsSelectorForm.ComboBox1.Items.Cast(Of String))
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CheckPhoneTypeQuotesAPasswordWithAQuoteOrTrailingBackslash()
         Ui.Start(Sub(ui)
                      File.WriteAllText(Path.Combine(ui.Device, "password.txt"), "q""uote\")
