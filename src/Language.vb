@@ -395,6 +395,7 @@ Public Class language
             Dim sread0 As New IO.StreamReader("Language.txt")
             sread0.ReadLine()
             liness = sread0.ReadLine
+            sread0.Close()
             If liness = "English" Then
                 ' English keeps a shorter window (height 389). The non-English path enlarges it to
                 ' 487 and rearranges the controls.
@@ -493,6 +494,7 @@ Public Class language
                 Form1.ColumnHeader1.Text = sread2.ReadLine
                 Form1.ColumnHeader2.Text = sread2.ReadLine
                 Form1.ColumnHeader3.Text = sread2.ReadLine
+                sread2.Close()
             Else
                 ' Only these exact names select UTF-8 decoding. Each group below picks its own
                 ' encoding, so a file must be saved in the encoding of the group its name belongs
@@ -598,6 +600,7 @@ Public Class language
                     Form1.ColumnHeader1.Text = sread2.ReadLine()
                     Form1.ColumnHeader2.Text = sread2.ReadLine()
                     Form1.ColumnHeader3.Text = sread2.ReadLine()
+                    sread2.Close()
                 ElseIf liness = "Spanish" Or liness = "French" Or liness = "Italian" Then
                     ' This group decodes the file as UTF-7. Without a byte order mark, a file
                     ' saved in another encoding will decode to different characters.
@@ -695,6 +698,7 @@ Public Class language
                     Form1.ColumnHeader1.Text = sread2.ReadLine
                     Form1.ColumnHeader2.Text = sread2.ReadLine
                     Form1.ColumnHeader3.Text = sread2.ReadLine
+                    sread2.Close()
                 ElseIf liness = "Dutch" Or liness = "Turkish" Or liness = "Afrikaans" Or liness = "Croatian" Then
                     ' This group decodes with the same ANSI code page as English, but it still
                     ' gets the enlarged non-English layout that follows.
@@ -791,6 +795,7 @@ Public Class language
                     Form1.ColumnHeader1.Text = sread2.ReadLine
                     Form1.ColumnHeader2.Text = sread2.ReadLine
                     Form1.ColumnHeader3.Text = sread2.ReadLine
+                    sread2.Close()
                 End If
                 ' Every name other than "English" reaches this point, including a name that
                 ' matches none of the branches above. In that case the designer texts stay, but
