@@ -137,6 +137,7 @@ Public Class input
 
             Form1.ProgressBar1.Maximum = cod_counter
             Dim saved As Boolean = True
+            Dim percentFont As New Font("Verdana", 8, FontStyle.Bold)
 
             ' This loop must filter exactly like the counting loop. An extra kept line would push
             ' Value past Maximum, and ProgressBar rejects that with an exception.
@@ -167,17 +168,14 @@ Public Class input
                 ' the loop ends at 75%.
                 Dim percentage = ((Form1.ProgressBar1.Value * 100 \ Form1.ProgressBar1.Maximum).ToString) & "%"
 
-                Using percentFont As New Font("Verdana", 8, FontStyle.Bold)
-                    g.DrawString(percentage, percentFont, Brushes.Black, 170, 4)
-                End Using
+                g.DrawString(percentage, percentFont, Brushes.Black, 170, 4)
 
             Next
 
             ' The loop always stops one step short of Maximum, so the bar is filled here.
             Form1.ProgressBar1.Value = Form1.ProgressBar1.Maximum
-            Using percentFont As New Font("Verdana", 8, FontStyle.Bold)
-                g.DrawString("100%", percentFont, Brushes.Black, 170, 4)
-            End Using
+            g.DrawString("100%", percentFont, Brushes.Black, 170, 4)
+            percentFont.Dispose()
 
             ' makealx writes read_temp.txt, which MakeJad reads and then deletes, so this order
             ' must hold.
