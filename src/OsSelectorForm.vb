@@ -5,7 +5,7 @@ Public Class OsSelectorForm
     ''' phonetype stays empty until CheckPhoneType recognises the connected phone.
     ''' </summary>
     Dim lang As New language, phonetype As String = ""
-    Private Sub os_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub OsSelectorForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'OS part
         lang.Load()
         Dim select_os As String = ""
@@ -46,7 +46,7 @@ Public Class OsSelectorForm
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadOS.Click
+    Private Sub LoadOS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadOS.Click
         If ComboBox1.Text = "" Then
             MsgBox(lang.ChooseOS, MsgBoxStyle.Exclamation)
             Exit Sub
@@ -144,12 +144,12 @@ Public Class OsSelectorForm
         Close()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel.Click
+    Private Sub Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel.Click
         Close()
     End Sub
     Private Sub CheckPhoneType()
 
-        Dim Device As String = Form1.MaskedTextBox1.Text
+        Dim password As String = Form1.MaskedTextBox1.Text
         Dim usbget1 As New Process
         usbget1.StartInfo.UseShellExecute = False
         usbget1.StartInfo.RedirectStandardOutput = True
@@ -159,9 +159,9 @@ Public Class OsSelectorForm
         Else
             ' Quotes are escaped and a trailing backslash is doubled, so the closing quote of the
             ' -w argument is not read as an escaped quote.
-            Dim quotedDevice As String = Device.Replace("""", "\""")
-            If quotedDevice.EndsWith("\") Then quotedDevice &= "\"
-            usbget1.StartInfo.Arguments = "-u ""-w" + quotedDevice + """ deviceinfo"
+            Dim quotedPassword As String = password.Replace("""", "\""")
+            If quotedPassword.EndsWith("\") Then quotedPassword &= "\"
+            usbget1.StartInfo.Arguments = "-u ""-w" + quotedPassword + """ deviceinfo"
         End If
         usbget1.StartInfo.CreateNoWindow = True
         usbget1.Start()
