@@ -8,7 +8,6 @@ Public Class OsSelectorForm
     Private Sub OsSelectorForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'OS part
         lang.Load()
-        Dim select_os As String = ""
         ' In a 64-bit process, CommonProgramFiles resolves to the non-x86 folder, so the
         ' hard-coded x86 path is tried second.
         Dim newdirectory As String = String.Concat(Environment.GetFolderPath(Environment.SpecialFolder.CommonProgramFiles), "\Research In Motion\Shared\Loader Files")
@@ -17,13 +16,12 @@ Public Class OsSelectorForm
             Dim Folder As String
             CheckPhoneType()
             For Each Folder In Directory.GetDirectories(newdirectory)
-                select_os = Folder
                 ' Only the first four characters of each folder name are compared with the model
                 ' number, so a package folder named "9700 something" is listed for phonetype
                 ' "9700". When no model was recognised, phonetype is empty, nothing matches and
                 ' the form closes.
-                If Path.GetFileName(select_os).Substring(0, 4) = phonetype.ToString Then
-                    ComboBox1.Items.Add(Path.GetFileName(select_os))
+                If Path.GetFileName(Folder).Substring(0, 4) = phonetype Then
+                    ComboBox1.Items.Add(Path.GetFileName(Folder))
                 End If
             Next
             If ComboBox1.Items.Count = 0 Then
@@ -34,9 +32,8 @@ Public Class OsSelectorForm
             Dim Folder As String
             CheckPhoneType()
             For Each Folder In Directory.GetDirectories(hard_newdirectory)
-                select_os = Folder
-                If Path.GetFileName(select_os).Substring(0, 4) = phonetype.ToString Then
-                    ComboBox1.Items.Add(Path.GetFileName(select_os))
+                If Path.GetFileName(Folder).Substring(0, 4) = phonetype Then
+                    ComboBox1.Items.Add(Path.GetFileName(Folder))
                 End If
             Next
             If ComboBox1.Items.Count = 0 Then
@@ -79,7 +76,6 @@ Public Class OsSelectorForm
                 export.WaitForExit()
                 Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Research In Motion\AppLoader\SearchPaths", True)
                 Dim child As String = ""
-                Dim childPath As String = ""
                 For Each child In key.GetSubKeyNames
                     Dim childKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Research In Motion\AppLoader\SearchPaths\" + child, True)
                     ' Keeps a search path only when the folder two levels above its Path value is
@@ -98,7 +94,6 @@ Public Class OsSelectorForm
                 export.WaitForExit()
                 Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Wow6432Node\Research In Motion\AppLoader\SearchPaths", True)
                 Dim child As String = ""
-                Dim childPath As String = ""
                 For Each child In key.GetSubKeyNames
                     Dim childKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Wow6432Node\Research In Motion\AppLoader\SearchPaths\" + child, True)
                     If Path.GetFileName(Path.GetDirectoryName(childKey.GetValue("Path"))) <> ComboBox1.Text Then
