@@ -36,10 +36,8 @@ Public Class input
         backuploc = Application.StartupPath & "\Backup\" & text
 
         Dim g As System.Drawing.Graphics
-        Dim tmpvalue As String
 
         g = Form1.ProgressBar1.CreateGraphics
-        Dim jl_password = Form1.MaskedTextBox1.Text
 
 
         ' An empty name leaves backuploc equal to the Backup folder itself, so empty input is
@@ -65,24 +63,21 @@ Public Class input
             Form1.ProgressBar1.Minimum = 0
             Form1.ProgressBar1.Value = 0
 
-            Dim codfolder As String = ""
             ' Every .cod file directly in the startup folder is deleted before the device is
             ' touched.
             Dim files() As String = IO.Directory.GetFiles(Application.StartupPath, "*.cod")
-            For Each codfiles As String In files
-                codfolder = codfiles
-                IO.File.Delete(codfolder)
+            For Each codfile As String In files
+                IO.File.Delete(codfile)
             Next
 
             MsgBox(lang.Flash)
             ' The radio stays off for the whole backup. The no-apps exit turns it back on itself;
             ' every other path reaches the onradio call at the end.
             jl.killradio()
-            tmpvalue = jl.output("dir -1").ToString
             ' Each module name is on its own line. A trailing newline leaves a final empty entry,
             ' which the filter below drops.
             Dim codlist() As String =
-              System.Text.RegularExpressions.Regex.Split(tmpvalue, System.Environment.NewLine)
+              System.Text.RegularExpressions.Regex.Split(jl.output("dir -1"), System.Environment.NewLine)
 
             ' Starts at 1, so it ends as kept modules plus one, and 1 means nothing was kept. With
             ' 3 kept modules it reaches 4.
@@ -166,7 +161,7 @@ Public Class input
 
                 ' Integer division truncates. Value 1 of Maximum 3 shows 33%, and with Maximum 4
                 ' the loop ends at 75%.
-                Dim percentage = ((Form1.ProgressBar1.Value * 100 \ Form1.ProgressBar1.Maximum).ToString) & "%"
+                Dim percentage = (Form1.ProgressBar1.Value * 100 \ Form1.ProgressBar1.Maximum) & "%"
 
                 g.DrawString(percentage, percentFont, Brushes.Black, 170, 4)
 
@@ -266,7 +261,7 @@ Public Class input
         ' The listing goes to a temp file in LocalApplicationData. MakeJad reads that file again
         ' and then deletes it.
         Dim FSO As IO.StreamWriter = IO.File.CreateText(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\read_temp.txt")
-        FSO.Write(jl.output("dir").ToString)
+        FSO.Write(jl.output("dir"))
         FSO.Close()
         FSO.Dispose()
 
@@ -366,8 +361,6 @@ Public Class input
         backuploc = Application.StartupPath & "\Backup\" & loc
 
         Dim objFSO As IO.StreamReader = New IO.StreamReader(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\read_temp.txt")
-
-        Dim App1_Found As Boolean = False
 
         Dim jad As New IO.StreamWriter(backuploc & "\backup.jad")
         jad.WriteLine("MIDlet-Name-" & app_count & ": BBSAK Backup")
