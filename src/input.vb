@@ -260,12 +260,12 @@ Public Class input
 
         ' The listing goes to a temp file in LocalApplicationData. MakeJad reads that file again
         ' and then deletes it.
-        Dim FSO As IO.StreamWriter = IO.File.CreateText(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\read_temp.txt")
-        FSO.Write(jl.output("dir"))
-        FSO.Close()
-        FSO.Dispose()
+        Dim tempWriter As IO.StreamWriter = IO.File.CreateText(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\read_temp.txt")
+        tempWriter.Write(jl.output("dir"))
+        tempWriter.Close()
+        tempWriter.Dispose()
 
-        Dim objFSO As IO.StreamReader = New IO.StreamReader(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\read_temp.txt")
+        Dim tempReader As IO.StreamReader = New IO.StreamReader(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\read_temp.txt")
 
         Dim line As String = "" 'go line by line
         Dim myapp As String = "" 'to store application name
@@ -276,9 +276,9 @@ Public Class input
 
         alx.WriteLine("<loader version=""1.0"">")
 
-        While objFSO.Peek >= 0
+        While tempReader.Peek >= 0
 
-            line = objFSO.ReadLine ' read a line
+            line = tempReader.ReadLine ' read a line
             myapp = "" 'reset
             myversion = "" ' reset
 
@@ -340,7 +340,7 @@ Public Class input
         alx.WriteLine("</loader>")
         alx.Close()
 
-        objFSO.Dispose()
+        tempReader.Dispose()
 
     End Sub
 
@@ -360,16 +360,16 @@ Public Class input
         Dim app_count As Integer = 1
         backuploc = Application.StartupPath & "\Backup\" & loc
 
-        Dim objFSO As IO.StreamReader = New IO.StreamReader(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\read_temp.txt")
+        Dim tempReader As IO.StreamReader = New IO.StreamReader(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\read_temp.txt")
 
         Dim jad As New IO.StreamWriter(backuploc & "\backup.jad")
         jad.WriteLine("MIDlet-Name-" & app_count & ": BBSAK Backup")
         jad.WriteLine("MIDlet-Version-" & app_count & ": v1.0")
         jad.WriteLine("MIDlet-Vendor-" & app_count & ": toolsmith.example")
 
-        While objFSO.Peek >= 0
+        While tempReader.Peek >= 0
 
-            line = objFSO.ReadLine ' read a line
+            line = tempReader.ReadLine ' read a line
             myapp = "" 'reset
             myversion = "" ' reset
             mysize = "" ' reset
@@ -414,7 +414,7 @@ Public Class input
 
         End While
 
-        objFSO.Dispose()
+        tempReader.Dispose()
         jad.Close()
 
 
