@@ -38,7 +38,6 @@ Public Class JavaLoader
         Dim jl_password = Form1.MaskedTextBox1.Text
 
         Dim CmdProcess As New Process
-        Dim CmdOutput As IO.StreamReader
         CmdProcess.StartInfo.UseShellExecute = False
         CmdProcess.StartInfo.RedirectStandardOutput = True
         CmdProcess.StartInfo.FileName = "javaloader.exe"
@@ -51,14 +50,11 @@ Public Class JavaLoader
 
         CmdProcess.StartInfo.CreateNoWindow = True
         CmdProcess.Start()
-        CmdOutput = CmdProcess.StandardOutput
-        Dim myoutput As String
         ' Standard output is read to the end before WaitForExit, so a full pipe cannot block the
         ' child.
-        myoutput = CmdOutput.ReadToEnd()
+        output = CmdProcess.StandardOutput.ReadToEnd()
         CmdProcess.WaitForExit()
         CmdProcess.Close()
-        output = myoutput
     End Function
 
     Public Sub onradio()
@@ -75,9 +71,7 @@ Public Class JavaLoader
     Public Sub itpolicy()
         killradio()
         lang.Load()
-        Dim returnvalue As MsgBoxResult
-        returnvalue = MsgBox(lang.FactoryReset, MsgBoxStyle.YesNo)
-        If returnvalue = MsgBoxResult.Yes Then
+        If MsgBox(lang.FactoryReset, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             If RunCommand("resettofactory") Then MsgBox(lang.FactoryResetSuccess)
         End If
 
@@ -86,9 +80,7 @@ Public Class JavaLoader
     Public Sub WipeDevice()
         killradio()
         lang.Load()
-        Dim returnvalue As MsgBoxResult
-        returnvalue = MsgBox(lang.FactoryReset, MsgBoxStyle.YesNo)
-        If returnvalue = MsgBoxResult.Yes Then
+        If MsgBox(lang.FactoryReset, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             If RunCommand("wipe") Then MsgBox(lang.DeviceWipeCompleted)
         End If
 
@@ -97,9 +89,7 @@ Public Class JavaLoader
     Public Sub wipeapps()
         killradio()
         lang.Load()
-        Dim returnvalue As MsgBoxResult
-        returnvalue = MsgBox(lang.Erase3rdParty, MsgBoxStyle.YesNo)
-        If returnvalue = MsgBoxResult.Yes Then
+        If MsgBox(lang.Erase3rdParty, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             If RunCommand("wipe -a") Then MsgBox(lang.WipeComplete)
         End If
 
