@@ -35,9 +35,9 @@ Public Class ProcessKiller
         For Each DeviceProcess As Process In RIMDeviceManager
             DeviceProcess.Kill()
         Next
-        Dim RimTrancode As Process() = Process.GetProcessesByName("Rim.Transcoder")
-        For Each TrancodeProcess As Process In RimTrancode
-            TrancodeProcess.Kill()
+        Dim RimTranscoder As Process() = Process.GetProcessesByName("Rim.Transcoder")
+        For Each TranscoderProcess As Process In RimTranscoder
+            TranscoderProcess.Kill()
         Next
         Dim BbDevMgrProcess As Process() = Process.GetProcessesByName("BbDevMgr")
         For Each myProcess As Process In BbDevMgrProcess
