@@ -336,7 +336,6 @@ Public Class language
         End Set
     End Property
 
-    Private PWBox As language = Nothing
     Private _psswrd As String
     Private _connect_text As String
     Private _reconnect_text As String
@@ -377,7 +376,6 @@ Public Class language
     Private _DeviceWipeCompleted_txt As String
     Private _Erase3rdParty_txt As String
     Private _WipeComplete_txt As String
-    Private _WipePhone_txt As String
 
     ''' <summary>
     ''' Reads Language.txt from the current working directory. The file's line order is the format:
@@ -434,7 +432,6 @@ Public Class language
                 Form1.TextBox1.Text = sread2.ReadLine()
                 Dim savetext As String = sread2.ReadLine()
                 Form1.SaveButton.Text = savetext
-                Form1.SaveButtonEventLog.Text = savetext
                 Form1.SaveButtonEventLog.Text = savetext
                 Form1.AddCODFiles.Text = sread2.ReadLine()
                 Form1.ClearAll.Text = sread2.ReadLine()
@@ -537,7 +534,6 @@ Public Class language
                     Dim savetext As String = sread2.ReadLine()
                     Form1.SaveButton.Text = savetext
                     Form1.SaveButtonEventLog.Text = savetext
-                    Form1.SaveButtonEventLog.Text = savetext
                     Form1.AddCODFiles.Text = sread2.ReadLine()
                     Form1.ClearAll.Text = sread2.ReadLine()
                     Form1.Label7.Text = sread2.ReadLine()
@@ -637,7 +633,6 @@ Public Class language
                     Dim savetext As String = sread2.ReadLine()
                     Form1.SaveButton.Text = savetext
                     Form1.SaveButtonEventLog.Text = savetext
-                    Form1.SaveButtonEventLog.Text = savetext
                     Form1.AddCODFiles.Text = sread2.ReadLine()
                     Form1.ClearAll.Text = sread2.ReadLine()
                     Form1.Label7.Text = sread2.ReadLine()
@@ -734,7 +729,6 @@ Public Class language
                     Form1.TextBox1.Text = sread2.ReadLine()
                     Dim savetext As String = sread2.ReadLine()
                     Form1.SaveButton.Text = savetext
-                    Form1.SaveButtonEventLog.Text = savetext
                     Form1.SaveButtonEventLog.Text = savetext
                     Form1.AddCODFiles.Text = sread2.ReadLine()
                     Form1.ClearAll.Text = sread2.ReadLine()
