@@ -13,10 +13,10 @@ Public Class language
     ''' </summary>
     Public Property Password() As String
         Get
-            Return _psswrd
+            Return _Password_txt
         End Get
         Set(ByVal Value As String)
-            _psswrd = Value
+            _Password_txt = Value
         End Set
     End Property
     Public Property connect_text() As String
@@ -336,7 +336,7 @@ Public Class language
         End Set
     End Property
 
-    Private _psswrd As String
+    Private _Password_txt As String
     Private _connect_text As String
     Private _reconnect_text As String
     Private _disconnect_text As String
@@ -387,14 +387,14 @@ Public Class language
         ' With no file, nothing is read. Controls keep their designer texts, the layout is
         ' unchanged, and every message property stays Nothing.
         If IO.File.Exists("Language.txt") Then
-            Dim liness As String
+            Dim languageName As String
             ' This first reader only finds the language name. It uses StreamReader's default UTF-8
             ' decoding, which is enough for a plain ASCII name.
-            Dim sread0 As New IO.StreamReader("Language.txt")
-            sread0.ReadLine()
-            liness = sread0.ReadLine
-            sread0.Close()
-            If liness = "English" Then
+            Dim nameReader As New IO.StreamReader("Language.txt")
+            nameReader.ReadLine()
+            languageName = nameReader.ReadLine
+            nameReader.Close()
+            If languageName = "English" Then
                 ' English keeps a shorter window (height 389). The non-English path enlarges it to
                 ' 487 and rearranges the controls.
                 Form1.Size = New Size(233, 389)
@@ -453,7 +453,7 @@ Public Class language
                 OsSelectorForm.LoadOS.Text = sread2.ReadLine()
                 _NoOS_txt = sread2.ReadLine
                 _ChooseOS_txt = sread2.ReadLine
-                _psswrd = sread2.ReadLine
+                _Password_txt = sread2.ReadLine
                 _installcod_text = sread2.ReadLine
                 _readsysfirst_text = sread2.ReadLine
                 _codexists_text = sread2.ReadLine
@@ -496,7 +496,7 @@ Public Class language
                 ' Only these exact names select UTF-8 decoding. Each group below picks its own
                 ' encoding, so a file must be saved in the encoding of the group its name belongs
                 ' to.
-                If liness = "Deutsch" Or liness = "Indonesian" Or liness = "Arabic" Or liness = "Chinese" Or liness = "Vietnamese" Then
+                If languageName = "Deutsch" Or languageName = "Indonesian" Or languageName = "Arabic" Or languageName = "Chinese" Or languageName = "Vietnamese" Then
                     ' A byte order mark in the file overrides UTF-8 here, as it does in the other
                     ' branches.
                     Dim sread2 As New IO.StreamReader("Language.txt", System.Text.Encoding.UTF8)
@@ -554,7 +554,7 @@ Public Class language
                     OsSelectorForm.LoadOS.Text = sread2.ReadLine()
                     _NoOS_txt = sread2.ReadLine
                     _ChooseOS_txt = sread2.ReadLine
-                    _psswrd = sread2.ReadLine
+                    _Password_txt = sread2.ReadLine
                     _installcod_text = sread2.ReadLine
                     _readsysfirst_text = sread2.ReadLine
                     _codexists_text = sread2.ReadLine
@@ -597,7 +597,7 @@ Public Class language
                     Form1.ColumnHeader2.Text = sread2.ReadLine()
                     Form1.ColumnHeader3.Text = sread2.ReadLine()
                     sread2.Close()
-                ElseIf liness = "Spanish" Or liness = "French" Or liness = "Italian" Then
+                ElseIf languageName = "Spanish" Or languageName = "French" Or languageName = "Italian" Then
                     ' This group decodes the file as UTF-7. Without a byte order mark, a file
                     ' saved in another encoding will decode to different characters.
                     Dim sread2 As New IO.StreamReader("Language.txt", System.Text.Encoding.UTF7)
@@ -653,7 +653,7 @@ Public Class language
                     OsSelectorForm.LoadOS.Text = sread2.ReadLine()
                     _NoOS_txt = sread2.ReadLine
                     _ChooseOS_txt = sread2.ReadLine
-                    _psswrd = sread2.ReadLine
+                    _Password_txt = sread2.ReadLine
                     _installcod_text = sread2.ReadLine
                     _readsysfirst_text = sread2.ReadLine
                     _codexists_text = sread2.ReadLine
@@ -694,7 +694,7 @@ Public Class language
                     Form1.ColumnHeader2.Text = sread2.ReadLine
                     Form1.ColumnHeader3.Text = sread2.ReadLine
                     sread2.Close()
-                ElseIf liness = "Dutch" Or liness = "Turkish" Or liness = "Afrikaans" Or liness = "Croatian" Then
+                ElseIf languageName = "Dutch" Or languageName = "Turkish" Or languageName = "Afrikaans" Or languageName = "Croatian" Then
                     ' This group decodes with the same ANSI code page as English, but it still
                     ' gets the enlarged non-English layout that follows.
                     Dim sread2 As New IO.StreamReader("Language.txt", System.Text.Encoding.Default)
@@ -750,7 +750,7 @@ Public Class language
                     OsSelectorForm.LoadOS.Text = sread2.ReadLine()
                     _NoOS_txt = sread2.ReadLine
                     _ChooseOS_txt = sread2.ReadLine
-                    _psswrd = sread2.ReadLine
+                    _Password_txt = sread2.ReadLine
                     _installcod_text = sread2.ReadLine
                     _readsysfirst_text = sread2.ReadLine
                     _codexists_text = sread2.ReadLine
